@@ -59,7 +59,7 @@ namespace Axvgctrl40
 
         public int SheetCount { get { return sheets.Count; } }
         public ISheet Sheets(int index) { return sheets[index]; }
-        public ISheet ActiveSheet { get { return sheets[0]; } }
+        public ISheet ActiveSheet { get { return Page; } }
         Sheet Page { get { return sheets[0]; } }
 
         /// <summary>The one control whose sheets NewUnit and AddUnit take as symbols: the last set wins.</summary>
