@@ -22,6 +22,8 @@ Public Class Form1
     Private Sub FillLib(ByVal vgctrl As Axvgctrl40.Axvgctrl)
         ListView1.Clear()
         ImageList1.Images.Clear()
+        ' With its handle made, the list copies each bitmap as it is added, so the bitmap can be disposed.
+        Dim hList As IntPtr = ImageList1.Handle
         Dim i As Integer
         For i = 0 To vgctrl.SheetCount - 1
             Dim Item As ListViewItem
@@ -43,6 +45,7 @@ Public Class Form1
             g.ReleaseHdc(hdc)
             g.Dispose()
             ImageList1.Images.Add(bmp)
+            bmp.Dispose()
         Next
     End Sub
 
