@@ -45,7 +45,6 @@ namespace vgctrl40
                 // The handler runs on whatever thread the control raises the event on, and any
                 // exception it throws propagates back into the COM call.
                 m_OnLinkChangedDelegate(unit);
-                return;
             }
         }
 
@@ -58,7 +57,6 @@ namespace vgctrl40
             if (m_OnMouseMoveDelegate != null)
             {
                 m_OnMouseMoveDelegate(x, y, unit);
-                return;
             }
         }
 
@@ -67,7 +65,6 @@ namespace vgctrl40
             if (m_OnOrgChangedDelegate != null)
             {
                 m_OnOrgChangedDelegate();
-                return;
             }
         }
 
@@ -76,7 +73,6 @@ namespace vgctrl40
             if (m_OnErrorDelegate != null)
             {
                 m_OnErrorDelegate(message);
-                return;
             }
         }
 
@@ -85,7 +81,6 @@ namespace vgctrl40
             if (m_OnModifyChangeDelegate != null)
             {
                 m_OnModifyChangeDelegate(modified);
-                return;
             }
         }
 
@@ -94,7 +89,6 @@ namespace vgctrl40
             if (m_OnDeleteUnitDelegate != null)
             {
                 m_OnDeleteUnitDelegate(unit);
-                return;
             }
         }
 
@@ -103,7 +97,6 @@ namespace vgctrl40
             if (m_OnAddUnitDelegate != null)
             {
                 m_OnAddUnitDelegate(unit);
-                return;
             }
         }
 
@@ -112,7 +105,6 @@ namespace vgctrl40
             if (m_OnDeleteSheetDelegate != null)
             {
                 m_OnDeleteSheetDelegate(sheet);
-                return;
             }
         }
 
@@ -121,7 +113,6 @@ namespace vgctrl40
             if (m_OnAddSheetDelegate != null)
             {
                 m_OnAddSheetDelegate(sheet);
-                return;
             }
         }
 
@@ -130,7 +121,6 @@ namespace vgctrl40
             if (m_OnSelectChangeDelegate != null)
             {
                 m_OnSelectChangeDelegate();
-                return;
             }
         }
 
@@ -143,7 +133,6 @@ namespace vgctrl40
             if (m_OnMessageDelegate != null)
             {
                 m_OnMessageDelegate(code, message);
-                return;
             }
         }
 
@@ -152,7 +141,6 @@ namespace vgctrl40
             if (m_OnSheetChangeDelegate != null)
             {
                 m_OnSheetChangeDelegate(sheet);
-                return;
             }
         }
 
@@ -161,7 +149,6 @@ namespace vgctrl40
             if (m_OnZoomChangeDelegate != null)
             {
                 m_OnZoomChangeDelegate(zoom);
-                return;
             }
         }
 
@@ -170,7 +157,6 @@ namespace vgctrl40
             if (m_OnUnitDblClickDelegate != null)
             {
                 m_OnUnitDblClickDelegate(unit);
-                return;
             }
         }
 
@@ -179,7 +165,6 @@ namespace vgctrl40
             if (m_OnUnitClickDelegate != null)
             {
                 m_OnUnitClickDelegate(unit);
-                return;
             }
         }
 
@@ -191,7 +176,6 @@ namespace vgctrl40
             if (m_OnRButtonDownDelegate != null)
             {
                 m_OnRButtonDownDelegate(x, y, unit);
-                return;
             }
         }
 
