@@ -1,3 +1,5 @@
+using System.Runtime.InteropServices;
+
 namespace vgctrl40
 {
 
@@ -6,29 +8,29 @@ namespace vgctrl40
     /// with ClassInterfaceType.None, COM clients reach the object only through the interfaces it
     /// implements, not a generated class interface.
     /// </summary>
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public sealed class IvgctrlEvents_SinkHelper : vgctrl40.IvgctrlEvents
+    [ClassInterface(ClassInterfaceType.None)]
+    public sealed class IvgctrlEvents_SinkHelper : IvgctrlEvents
     {
         /// <summary>
         /// Each delegate field holds the host's handler for one event; null means no handler is
         /// registered and that event is dropped.
         /// </summary>
-        public vgctrl40.IvgctrlEvents_OnLinkChangedEventHandler m_OnLinkChangedDelegate;
-        public vgctrl40.IvgctrlEvents_OnMouseMoveEventHandler m_OnMouseMoveDelegate;
-        public vgctrl40.IvgctrlEvents_OnOrgChangedEventHandler m_OnOrgChangedDelegate;
-        public vgctrl40.IvgctrlEvents_OnErrorEventHandler m_OnErrorDelegate;
-        public vgctrl40.IvgctrlEvents_OnModifyChangeEventHandler m_OnModifyChangeDelegate;
-        public vgctrl40.IvgctrlEvents_OnDeleteUnitEventHandler m_OnDeleteUnitDelegate;
-        public vgctrl40.IvgctrlEvents_OnAddUnitEventHandler m_OnAddUnitDelegate;
-        public vgctrl40.IvgctrlEvents_OnDeleteSheetEventHandler m_OnDeleteSheetDelegate;
-        public vgctrl40.IvgctrlEvents_OnAddSheetEventHandler m_OnAddSheetDelegate;
-        public vgctrl40.IvgctrlEvents_OnSelectChangeEventHandler m_OnSelectChangeDelegate;
-        public vgctrl40.IvgctrlEvents_OnMessageEventHandler m_OnMessageDelegate;
-        public vgctrl40.IvgctrlEvents_OnSheetChangeEventHandler m_OnSheetChangeDelegate;
-        public vgctrl40.IvgctrlEvents_OnZoomChangeEventHandler m_OnZoomChangeDelegate;
-        public vgctrl40.IvgctrlEvents_OnUnitDblClickEventHandler m_OnUnitDblClickDelegate;
-        public vgctrl40.IvgctrlEvents_OnUnitClickEventHandler m_OnUnitClickDelegate;
-        public vgctrl40.IvgctrlEvents_OnRButtonDownEventHandler m_OnRButtonDownDelegate;
+        public IvgctrlEvents_OnLinkChangedEventHandler m_OnLinkChangedDelegate;
+        public IvgctrlEvents_OnMouseMoveEventHandler m_OnMouseMoveDelegate;
+        public IvgctrlEvents_OnOrgChangedEventHandler m_OnOrgChangedDelegate;
+        public IvgctrlEvents_OnErrorEventHandler m_OnErrorDelegate;
+        public IvgctrlEvents_OnModifyChangeEventHandler m_OnModifyChangeDelegate;
+        public IvgctrlEvents_OnDeleteUnitEventHandler m_OnDeleteUnitDelegate;
+        public IvgctrlEvents_OnAddUnitEventHandler m_OnAddUnitDelegate;
+        public IvgctrlEvents_OnDeleteSheetEventHandler m_OnDeleteSheetDelegate;
+        public IvgctrlEvents_OnAddSheetEventHandler m_OnAddSheetDelegate;
+        public IvgctrlEvents_OnSelectChangeEventHandler m_OnSelectChangeDelegate;
+        public IvgctrlEvents_OnMessageEventHandler m_OnMessageDelegate;
+        public IvgctrlEvents_OnSheetChangeEventHandler m_OnSheetChangeDelegate;
+        public IvgctrlEvents_OnZoomChangeEventHandler m_OnZoomChangeDelegate;
+        public IvgctrlEvents_OnUnitDblClickEventHandler m_OnUnitDblClickDelegate;
+        public IvgctrlEvents_OnUnitClickEventHandler m_OnUnitClickDelegate;
+        public IvgctrlEvents_OnRButtonDownEventHandler m_OnRButtonDownDelegate;
         /// <summary>
         /// Connection cookie for this sink's advise on the control; zero means not yet connected.
         /// It must be kept for as long as the sink is connected, because disconnecting needs the
@@ -36,7 +38,7 @@ namespace vgctrl40
         /// </summary>
         public int m_dwCookie;
 
-        public void OnLinkChanged(vgctrl40.IUnit unit)
+        public void OnLinkChanged(IUnit unit)
         {
             // A missing handler is not an error: the notification returns quietly so the control's
             // call never fails for lack of a listener.
@@ -52,7 +54,7 @@ namespace vgctrl40
         /// Passes the pointer coordinates through unchanged, so the handler gets them in the same
         /// units the control reports them in; unit may be null when nothing lies under the pointer.
         /// </summary>
-        public void OnMouseMove(double x, double y, vgctrl40.IUnit unit)
+        public void OnMouseMove(double x, double y, IUnit unit)
         {
             if (m_OnMouseMoveDelegate != null)
             {
@@ -84,7 +86,7 @@ namespace vgctrl40
             }
         }
 
-        public void OnDeleteUnit(vgctrl40.IUnit unit)
+        public void OnDeleteUnit(IUnit unit)
         {
             if (m_OnDeleteUnitDelegate != null)
             {
@@ -92,7 +94,7 @@ namespace vgctrl40
             }
         }
 
-        public void OnAddUnit(vgctrl40.IUnit unit)
+        public void OnAddUnit(IUnit unit)
         {
             if (m_OnAddUnitDelegate != null)
             {
@@ -100,7 +102,7 @@ namespace vgctrl40
             }
         }
 
-        public void OnDeleteSheet(vgctrl40.ISheet sheet)
+        public void OnDeleteSheet(ISheet sheet)
         {
             if (m_OnDeleteSheetDelegate != null)
             {
@@ -108,7 +110,7 @@ namespace vgctrl40
             }
         }
 
-        public void OnAddSheet(vgctrl40.ISheet sheet)
+        public void OnAddSheet(ISheet sheet)
         {
             if (m_OnAddSheetDelegate != null)
             {
@@ -136,7 +138,7 @@ namespace vgctrl40
             }
         }
 
-        public void OnSheetChange(vgctrl40.ISheet sheet)
+        public void OnSheetChange(ISheet sheet)
         {
             if (m_OnSheetChangeDelegate != null)
             {
@@ -152,7 +154,7 @@ namespace vgctrl40
             }
         }
 
-        public void OnUnitDblClick(vgctrl40.IUnit unit)
+        public void OnUnitDblClick(IUnit unit)
         {
             if (m_OnUnitDblClickDelegate != null)
             {
@@ -160,7 +162,7 @@ namespace vgctrl40
             }
         }
 
-        public void OnUnitClick(vgctrl40.IUnit unit)
+        public void OnUnitClick(IUnit unit)
         {
             if (m_OnUnitClickDelegate != null)
             {
@@ -171,7 +173,7 @@ namespace vgctrl40
         /// <summary>
         /// Carries the same arguments as OnMouseMove, so one handler shape can serve both.
         /// </summary>
-        public void OnRButtonDown(double x, double y, vgctrl40.IUnit unit)
+        public void OnRButtonDown(double x, double y, IUnit unit)
         {
             if (m_OnRButtonDownDelegate != null)
             {
