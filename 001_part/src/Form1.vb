@@ -16,8 +16,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the thumbnail list from every sheet of the given library control, one 64x64 image
-    ''' per sheet, so the size matches ImageList1.ImageSize and nothing is rescaled.
+    ''' Rebuilds the thumbnail list from every sheet of the given library control, one image per
+    ''' sheet in ImageList1.ImageSize, so nothing is rescaled.
     ''' </summary>
     Private Sub FillLib(ByVal vgctrl As Axvgctrl40.Axvgctrl)
         ListView1.Clear()
@@ -35,12 +35,12 @@ Public Class Form1
             Item.ImageIndex = i
 
             Dim bmp As Bitmap
-            bmp = New Bitmap(64, 64)
+            bmp = New Bitmap(ImageList1.ImageSize.Width, ImageList1.ImageSize.Height)
             Dim g As Graphics
             g = Graphics.FromImage(bmp)
-            Dim hdc As IntPtr = Nothing
+            Dim hdc As IntPtr
             hdc = g.GetHdc
-            ASheet.PaintIn(hdc.ToInt32, 64, 64)
+            ASheet.PaintIn(hdc.ToInt32, ImageList1.ImageSize.Width, ImageList1.ImageSize.Height)
             ' The HDC must be released before the Graphics is disposed or the bitmap is used.
             g.ReleaseHdc(hdc)
             g.Dispose()
