@@ -26,8 +26,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' BackColor takes an unsigned 32-bit value, so the integer literal is converted.
-        Text1.BackColor = Convert.ToUInt32(255)
+        Text1.BackColor = 255
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
